@@ -20,4 +20,49 @@ Public Class MainTests
         Assert.Equal({"splash, menu visible: False", "menu: ファイルユーティリティマスタ"}, steps)
     End Sub
 
+    ''' <summary>
+    ''' The menu keeps one live window of each kind, and refuses to close while a dump or a
+    ''' compare runs.
+    ''' </summary>
+    <Fact>
+    Public Sub Menu_keeps_one_window_of_each_kind_and_stays_open_while_a_run_goes()
+        Dim menu = Ui.OpenMenu()
+        Dim data = Path.GetTempFileName()
+        Try
+            File.WriteAllText(data, String.Join(vbCrLf, Enumerable.Range(1, 3000).Select(Function(i) i.ToString("00000"))))
+            menu.btn_lst.PerformClick()
+            menu.btn_lst.PerformClick()
+            Dim lst = Application.OpenForms.OfType(Of Frm_lst)().Single()
+            menu.btn_cp.PerformClick()
+            menu.btn_cp.PerformClick()
+            Dim cp = Application.OpenForms.OfType(Of Frm_cp_01)().Single()
+
+            lst.txt_lst_in.Text = data
+            lst.txt_lst_out.Text = data & ".out"
+            Dim tried As Boolean
+            Dim msgs = Ui.Answering(Sub() lst.btn_lst_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.No},
+                                    Sub() If lst.btn_lst_can.Enabled AndAlso Not tried Then tried = True : menu.Close())
+            Assert.Equal("ダンプ処理実行中です", msgs(1))
+
+            cp.txt_cp_in_01.Text = data
+            cp.txt_cp_in_02.Text = data
+            cp.txt_cp_out.Text = data & ".out"
+            tried = False
+            msgs = Ui.Answering(Sub() cp.btn_cp_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.No},
+                                Sub() If cp.btn_cp_can.Enabled AndAlso Not tried Then tried = True : menu.Close())
+            Assert.Equal("コンペア処理実行中です", msgs(1))
+            Assert.False(menu.IsDisposed)
+
+            lst.Close()
+            menu.btn_lst.PerformClick()
+            Assert.NotSame(lst, Application.OpenForms.OfType(Of Frm_lst)().Single())
+        Finally
+            For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                f.Close()
+            Next
+            File.Delete(data)
+            File.Delete(data & ".out")
+        End Try
+    End Sub
+
 End Class
