@@ -22,7 +22,8 @@ Public Class MainTests
 
     ''' <summary>
     ''' The menu keeps one live window of each kind, and refuses to close while a dump or a
-    ''' compare runs.
+    ''' compare runs; each run is then cancelled, as a run that goes on under the test's timer
+    ''' after a message box of the menu can crawl under Mono.
     ''' </summary>
     <Fact>
     Public Sub Menu_keeps_one_window_of_each_kind_and_stays_open_while_a_run_goes()
@@ -40,16 +41,16 @@ Public Class MainTests
             lst.txt_lst_in.Text = data
             lst.txt_lst_out.Text = data & ".out"
             Dim tried As Boolean
-            Dim msgs = Ui.Answering(Sub() lst.btn_lst_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.No},
-                                    Sub() If lst.btn_lst_can.Enabled AndAlso Not tried Then tried = True : menu.Close())
+            Dim msgs = Ui.Answering(Sub() lst.btn_lst_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.Yes},
+                                    Sub() If lst.btn_lst_can.Enabled AndAlso Not tried Then tried = True : menu.Close() : lst.btn_lst_can.PerformClick())
             Assert.Equal("ダンプ処理実行中です", msgs(1))
 
             cp.txt_cp_in_01.Text = data
             cp.txt_cp_in_02.Text = data
             cp.txt_cp_out.Text = data & ".out"
             tried = False
-            msgs = Ui.Answering(Sub() cp.btn_cp_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.No},
-                                Sub() If cp.btn_cp_can.Enabled AndAlso Not tried Then tried = True : menu.Close())
+            msgs = Ui.Answering(Sub() cp.btn_cp_run.PerformClick(), {DialogResult.Yes, DialogResult.OK, DialogResult.Yes},
+                                Sub() If cp.btn_cp_can.Enabled AndAlso Not tried Then tried = True : menu.Close() : cp.btn_cp_can.PerformClick())
             Assert.Equal("コンペア処理実行中です", msgs(1))
             Assert.False(menu.IsDisposed)
 
