@@ -131,9 +131,9 @@ Public Class Share_Class
         ' Len counts characters, not bytes, so each double-byte character becomes one hex value.
         int_LENREC = Len(str_REC)
         For int_CPNT = 1 To int_LENREC
-            ' The hex digits are not padded, so "A" gives "41" and a tab gives "9". Right keeps at
-            ' most four digits for each character.
-            str_TEMP = Hex(Asc(Mid(str_REC, int_CPNT, 1)))
+            ' The hex digits are padded to at least two, so "A" gives "41" and a tab gives "09". Right
+            ' keeps at most four digits for each character.
+            str_TEMP = Hex(Asc(Mid(str_REC, int_CPNT, 1))).PadLeft(2, "0"c)
             str_REC2 = Right(str_TEMP, 4)
             Fuc_hexdata = Fuc_hexdata & str_REC2
         Next

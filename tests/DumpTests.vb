@@ -58,6 +58,12 @@ Public Class DumpTests
     End Sub
 
     <Fact>
+    Public Sub A_character_below_h10_keeps_two_hex_digits()
+        Dump("A" & vbTab & "B", Nothing, Nothing, {DialogResult.Yes, DialogResult.No})
+        Assert.Equal({"    0001 A" & vbTab & "B", "         404", "         192"}, File.ReadAllLines(outFile).Skip(8).Take(3))
+    End Sub
+
+    <Fact>
     Public Sub Range_dumps_only_its_lines_with_their_numbers()
         Dim lines = "L1|L2|L3|L4|longest5"
         Dump(lines, "2", "3", {DialogResult.Yes, DialogResult.No})
