@@ -74,7 +74,8 @@ Partial Public Class Frm_cp_01
 
         TextBox1.BackColor = Color.White
 
-        ' wcnt and CCnt are reused by every character scan below. sv_stKey stays 0 until the
+        ' wcnt and CCnt are reused by every character scan below, and ICnt holds each value that
+        ' Integer.TryParse reads until the gap check counts keys with it. sv_stKey stays 0 until the
         ' gap check finds the first empty key, then holds that key's number from 1 to 10.
         Dim wcnt As Integer
         Dim CCnt As Integer
@@ -108,10 +109,11 @@ Partial Public Class Frm_cp_01
                         Exit Sub
                     End If
                 Next CCnt
-                ' Option Strict Off lets the text be compared as a number. The accepted range
-                ' is 1 to 99999: 0 and 100000 fail, 99999 passes. The point and comma scan
-                ' must come first, because 0.5 would pass this range test on its own.
-                If TextBox1.Text > 0 And TextBox1.Text < 100000 Then
+                ' Integer.TryParse reads plain whole numbers only, so forms that IsNumeric also
+                ' accepts, such as 1e3, fail here as Integer.Parse would fail on them in the
+                ' output. The accepted range is 1 to 99999: 0 and 100000 fail, 99999 passes. The
+                ' point and comma scan comes first, so 0.5 gets the whole-number message.
+                If Integer.TryParse(TextBox1.Text, ICnt) AndAlso ICnt > 0 AndAlso ICnt < 100000 Then
                     TextBox1.ForeColor = Color.Black
                     TextBox1.BackColor = System.Drawing.Color.White
                 Else
@@ -152,15 +154,15 @@ Partial Public Class Frm_cp_01
         '２０１０／１１／２５　Ａｄｄ　Ｓｔａｒｔ
         txt_cp_in_st01.ForeColor = Color.Black
         ' The same check runs for every start and length box, start before length and key 1
-        ' through key 10, so the first bad box in that order is the one reported. Numeric text
-        ' must be a whole number of at least 1. Empty text is allowed here and means the key
-        ' is unused. Any other text is rejected.
-        If IsNumeric(txt_cp_in_st01.Text) = True Then
+        ' through key 10, so the first bad box in that order is the one reported. Text must be
+        ' a plain whole number that Integer.TryParse reads, at least 1; 1.5, 1,000 and 1e3 are
+        ' not. Empty text is allowed here and means the key is unused. Any other text is rejected.
+        If Integer.TryParse(txt_cp_in_st01.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st01.Text)
-            ' This scan must run before Integer.Parse, which throws on text such as 1.5 or
-            ' 1,000 instead of returning a failure.
+            ' Integer.TryParse above already refuses text such as 1.5 or 1,000, so Integer.Parse
+            ' below never throws on it.
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st01.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st01.Text, CCnt, 1) = "," Then
@@ -194,7 +196,7 @@ Partial Public Class Frm_cp_01
         ' Lengths follow the same rules as start positions, so a length of 0 is rejected just
         ' like a start of 0.
         txt_cp_in_len01.ForeColor = Color.Black
-        If IsNumeric(txt_cp_in_len01.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len01.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len01.Text)
@@ -226,7 +228,7 @@ Partial Public Class Frm_cp_01
         End If
 
         txt_cp_in_st02.ForeColor = Color.Black
-        If IsNumeric(txt_cp_in_st02.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st02.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st02.Text)
@@ -258,7 +260,7 @@ Partial Public Class Frm_cp_01
         End If
 
         txt_cp_in_len02.ForeColor = Color.Black
-        If IsNumeric(txt_cp_in_len02.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len02.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len02.Text)
@@ -290,7 +292,7 @@ Partial Public Class Frm_cp_01
         End If
 
         txt_cp_in_st03.ForeColor = Color.Black
-        If IsNumeric(txt_cp_in_st03.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st03.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st03.Text)
@@ -322,7 +324,7 @@ Partial Public Class Frm_cp_01
         End If
 
         txt_cp_in_len03.ForeColor = Color.Black
-        If IsNumeric(txt_cp_in_len03.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len03.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len03.Text)
@@ -355,7 +357,7 @@ Partial Public Class Frm_cp_01
 
         ' From key 4 on, the text colour is set inside each branch instead of before the
         ' check. The result is the same: black unless this box is rejected.
-        If IsNumeric(txt_cp_in_st04.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st04.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st04.Text)
@@ -388,7 +390,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len04.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len04.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len04.Text)
@@ -421,7 +423,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st05.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st05.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st05.Text)
@@ -454,7 +456,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len05.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len05.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len05.Text)
@@ -487,7 +489,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st06.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st06.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st06.Text)
@@ -520,7 +522,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len06.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len06.Text, ICnt) = True Then
 
             '整数チェック
             '小数点チェック
@@ -554,7 +556,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st07.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st07.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st07.Text)
@@ -587,7 +589,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len07.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len07.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len07.Text)
@@ -620,7 +622,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st08.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st08.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st08.Text)
@@ -653,7 +655,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len08.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len08.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len08.Text)
@@ -686,7 +688,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st09.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st09.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st09.Text)
@@ -719,7 +721,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len09.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len09.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len09.Text)
@@ -752,7 +754,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_st10.Text) = True Then
+        If Integer.TryParse(txt_cp_in_st10.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st10.Text)
@@ -785,7 +787,7 @@ Partial Public Class Frm_cp_01
             Exit Sub
         End If
 
-        If IsNumeric(txt_cp_in_len10.Text) = True Then
+        If Integer.TryParse(txt_cp_in_len10.Text, ICnt) = True Then
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_len10.Text)

@@ -108,6 +108,7 @@ Public Class CompareTests
     <Theory>
     <InlineData("A", "A", "1.5,1", Nothing, "整数を入力して下さい。")>
     <InlineData("A", "A", "1,a", Nothing, "整数を入力して下さい。")>
+    <InlineData("A", "A", "1e3,1", Nothing, "整数を入力して下さい。")>
     <InlineData("A", "A", "0,1", Nothing, "ゼロより大きい値を入力して下さい。")>
     <InlineData("A", "A", "1,", Nothing, "長さを入力して下さい。")>
     <InlineData("A", "A", ",1", Nothing, "開始桁を入力して下さい。")>
@@ -115,6 +116,7 @@ Public Class CompareTests
     <InlineData("A", "A", Nothing, "", "出力比較結果件数を指定して下さい。")>
     <InlineData("A", "A", Nothing, "0", "指定した値に誤りがあります。")>
     <InlineData("A", "A", Nothing, "1.5", "整数を入力して下さい。")>
+    <InlineData("A", "A", Nothing, "1e3", "指定した値に誤りがあります。")>
     <InlineData(Nothing, "A", Nothing, Nothing, "比較元ファイル(OLD)が存在しません。")>
     <InlineData("A", Nothing, Nothing, Nothing, "比較先ファイル(NEW)が存在しません。")>
     <InlineData("", "A", Nothing, Nothing, "比較元ファイル(OLD)が０件です。")>
@@ -127,6 +129,7 @@ Public Class CompareTests
         Assert.Equal(message, msgs.Last())
         Assert.False(File.Exists(outFile))
         Assert.True(cp.btn_cp_run.Enabled)
+        Assert.True(cp.btn_cp_end.Enabled)
     End Sub
 
 End Class
