@@ -242,6 +242,7 @@ Partial Public Class Frm_cp_01
             If blCancel_Flg = True Then
                 ' A cancel leaves the run unfinished and skips the checks, compare and output
                 ' below.
+                Fs1.Close()
                 Exit Sub
             End If
             Fs1.ReadLine()
@@ -263,6 +264,7 @@ Partial Public Class Frm_cp_01
             Application.DoEvents()
             '現在処理を中止する場合
             If blCancel_Flg = True Then
+                Fs2.Close()
                 Exit Sub
             End If
             Fs2.ReadLine()
@@ -295,6 +297,7 @@ Partial Public Class Frm_cp_01
             Application.DoEvents()
             '現在処理を中止する場合
             If blCancel_Flg = True Then
+                Fs1.Close()
                 Exit Sub
             End If
             ShIns.strCP_TREC1(WKREC1) = Fs1.ReadLine()
@@ -331,6 +334,7 @@ Partial Public Class Frm_cp_01
             Application.DoEvents()
             '現在処理を中止する場合
             If blCancel_Flg = True Then
+                Fs2.Close()
                 Exit Sub
             End If
             ShIns.strCP_TREC2(WKREC2) = Fs2.ReadLine()

@@ -391,6 +391,7 @@ Public Class Frm_lst
                     ' An empty line stops the whole run, even when it lies outside the chosen
                     ' range, because this check runs before the range test.
                     If buffer = "" Then
+                        sr.Close()
                         MsgBox("入力レコード内容にゼロバイトのレコードがあります。", 16, "ファイルダンプ")
                         Sub_lst_btn_ctrl()
                         ProgressBar1.Value = 0
