@@ -338,6 +338,8 @@ Public Class Frm_lst
                 Loop
 
                 sr.Close()
+                ' A cancel while reading skips the output, so an existing result file stays as it was.
+                If LSTCancel_Flg = True Then GoTo Cancel_Process
 
                 '出力範囲指定(開始件数)が入力レコード数を超えていないかチェック
                 If Val(txt_lst_op_st.Text) > Total_rec Then
@@ -428,6 +430,7 @@ Public Class Frm_lst
                 Loop
 
                 sr.Close()
+                If LSTCancel_Flg = True Then GoTo Cancel_Process
                 '出力ファイルオープン
                 File_out_name = txt_lst_out.Text
                 Dim sw As System.IO.StreamWriter
@@ -494,6 +497,7 @@ Public Class Frm_lst
                 sw.Close()
             End If
         End If
+Cancel_Process:
         '中止時の処理
         If LSTCancel_Flg = True Then    '中止ボタン押下時の処理
             MsgBox("処理を中断しました。", 64, "ファイルダンプ")

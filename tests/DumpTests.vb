@@ -85,7 +85,7 @@ Public Class DumpTests
         Assert.Equal({"処理を中止しますか？", "処理を中断しました。"}, msgs.Skip(1))
         Assert.True(lst.btn_lst_run.Enabled)
         Assert.False(lst.btn_lst_can.Enabled)
-        Assert.DoesNotContain(File.ReadAllLines(outFile), Function(l) l.StartsWith("  RECORD"))
+        Assert.False(File.Exists(outFile))
     End Sub
 
     ''' <summary>Each wrong input stops the run with its message and writes nothing.</summary>
