@@ -117,7 +117,7 @@ Partial Public Class Frm_cp_01
 
         Else
             '処理開始
-            Call Key_date_chk()
+            Call Key_data_chk()
 
             ' Go on only when err_sw is still 0 after the check.
             If err_sw = 0 Then

@@ -12,7 +12,7 @@ Partial Public Class Frm_cp_01
     '　引数：なし
     '　戻値：なし
     '================================================================================
-    Private Sub Key_date_chk()
+    Private Sub Key_data_chk()
 
         ' Validates the difference limit and the ten key pairs in a fixed order and stops at
         ' the first problem, so the user sees one message and focus lands on one box. err_sw

@@ -388,7 +388,7 @@ Partial Public Class Frm_cp_01
     ''' コンペア処理
     ''' </summary>
     Public Sub Sub_cp_compare()
-        On Error GoTo L0
+        On Error GoTo Err_Process
 
         Dim WKREC1 As Integer = 0
         Dim WKREC2 As Integer = 0
@@ -485,7 +485,7 @@ Partial Public Class Frm_cp_01
         '７０％
         ProgressBar1.Value = 70
 
-L0:
+Err_Process:
         If Err.Number <> 0 Then
             MsgBox("エラー番号" & CStr(Err.Number) & ":" & Err.Description, MsgBoxStyle.Critical, "ファイルコンペア")
             ShIns.strCP_FLG_ERR = "1"
@@ -498,7 +498,7 @@ L0:
     '''キー項目ファイルコンペア処理
     ''' </summary>
     Public Sub Sub_cp_key_compare()
-        On Error GoTo L0
+        On Error GoTo Err_Process
 
         Dim WKREC1 As Integer = 0
         Dim WKREC2 As Integer = 0
@@ -642,7 +642,7 @@ L0:
             WKREC3 = WKREC3 + 1
         Loop
 
-L0:
+Err_Process:
         If Err.Number <> 0 Then
             MsgBox("エラー番号" & CStr(Err.Number) & ":" & Err.Description, MsgBoxStyle.Critical, "ファイルコンペア")
             ShIns.strCP_FLG_ERR = "1"
@@ -654,8 +654,8 @@ L0:
     ''' コンペア_m結果の不一致位置マークを作成
     ''' </summary>
     Public Function FucCP_byte_compare(ByVal str_WREC1 As String, ByVal str_WREC2 As String) As String
-        ' Any runtime error jumps to L0, which reports it and sets strCP_FLG_ERR.
-        On Error GoTo L0
+        ' Any runtime error jumps to Err_Process, which reports it and sets strCP_FLG_ERR.
+        On Error GoTo Err_Process
 
         Dim Col_CNT1 As Integer
         Dim Col_CNT2 As Integer
@@ -685,7 +685,7 @@ L0:
             Col_CNT2 = Col_CNT2 + 2
         Loop
 
-L0:
+Err_Process:
         If Err.Number <> 0 Then
             MsgBox("エラー番号" & CStr(Err.Number) & ":" & Err.Description, MsgBoxStyle.Critical, "ファイルコンペア")
             ShIns.strCP_FLG_ERR = "1"

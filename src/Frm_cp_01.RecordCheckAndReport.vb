@@ -592,7 +592,7 @@ L_Sub_cp_output_end:
         TextBox1.Enabled = blBtn_Stat
     End Function
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub Frm_cp_01_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         '処理実行中は終了できなくする
 
 

@@ -605,7 +605,7 @@ Err_Process:
     ''' This cancels closing while a run is in progress, including closing with the window's close
     ''' box.
     ''' </summary>
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub Frm_lst_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         'プログラム実行中は閉じない
         If share_instance.blExe_Flg = True Then
             e.Cancel = True

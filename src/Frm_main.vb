@@ -106,7 +106,7 @@ Public Class Frm_main
 #End Region
 
 #Region " Close"
-    Private Sub Form1_Closing(ByVal sender As Object, _
+    Private Sub Frm_main_Closing(ByVal sender As Object, _
             ByVal e As System.ComponentModel.CancelEventArgs) _
             Handles MyBase.Closing
 

@@ -12,7 +12,7 @@ Public Class Opening
     ''' The form has no border or control box, so this button is the only way to close the start-up
     ''' screen.
     ''' </summary>
-    Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStart.Click
+    Private Sub cmdStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStart.Click
         Me.Close()
     End Sub
 
