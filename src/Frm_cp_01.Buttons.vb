@@ -70,7 +70,7 @@ Partial Public Class Frm_cp_01
                 stMSG = MsgBox("指定したファイルは既に存在しています。" & Chr(10) & _
                                "上書きしますか？", 36, "ファイルコンペア")
 
-                If Not CDbl(stMSG) = MsgBoxResult.Yes Then
+                If Not stMSG = MsgBoxResult.Yes Then
 
                     txt_cp_out.Text = Nothing
                     ofdl_mn = Nothing
@@ -130,7 +130,7 @@ Partial Public Class Frm_cp_01
                                "格納結果     ：" & txt_cp_out.Text _
                                , MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルコンペア")
 
-                If CDbl(stMSG) = MsgBoxResult.Yes Then
+                If stMSG = MsgBoxResult.Yes Then
 
                     ' Lock the buttons so the form cannot be closed or started again during the
                     ' comparison.
@@ -161,11 +161,11 @@ Partial Public Class Frm_cp_01
                     If err_sw = 0 And _
                        ShIns.strCP_FLG_ERR <> "1" Then
 
-                        stMSG = CStr(MsgBox("コンペアが完了しました。" & ControlChars.CrLf & "結果ファイルのあるフォルダを開きますか？" _
-                                       , MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルコンペア"))
+                        stMSG = MsgBox("コンペアが完了しました。" & ControlChars.CrLf & "結果ファイルのあるフォルダを開きますか？" _
+                                       , MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルコンペア")
 
                         btn_cp_end.Enabled = True
-                        If CDbl(stMSG) = MsgBoxResult.Yes Then
+                        If stMSG = MsgBoxResult.Yes Then
                             Dim fpath As String
                             fpath = ShIns.Fuc_file_path_get(ShIns.strCP_OTFILENAME)
                             ' The folder opens only when a path comes back.

@@ -676,7 +676,7 @@ Err_Process:
             End If
             ' One mark is made per two characters, which is one original byte. For example,
             ' "41424344" against "41424544" gives "  * ".
-            If CStr(Mid(str_WREC1, Col_CNT1, 2)) = CStr(Mid(str_WREC2, Col_CNT2, 2)) Then
+            If Mid(str_WREC1, Col_CNT1, 2) = Mid(str_WREC2, Col_CNT2, 2) Then
                 FucCP_byte_compare = FucCP_byte_compare & " "
             Else
                 FucCP_byte_compare = FucCP_byte_compare & "*"

@@ -264,10 +264,10 @@ L_Sub_cp_infile_lenchk_end:
         Dim strRECORD_NEW As String '比較先レコード出力
         Dim strTITLE_OLD As String  '比較元タイトル出力
         Dim strTITLE_NEW As String  '比較先タイトル出力
-        Dim intLenKEY_OLD As String    '比較元キー合計サイズ
-        Dim intLenKEY_NEW As String    '比較先キー合計サイズ
-        Dim intMAX_Len As String   '最大キーサイズ
-        Dim Sp_msg As Object        '空白文字
+        Dim intLenKEY_OLD As Integer   '比較元キー合計サイズ
+        Dim intLenKEY_NEW As Integer   '比較先キー合計サイズ
+        Dim intMAX_Len As Integer  '最大キーサイズ
+        Dim Sp_msg As String        '空白文字
         Dim strKEY_CNT_OLD As String    '比較元キータイトル空白位置
         Dim strKEY_CNT_NEW As String    '比較先キータイトル空白位置
 
@@ -465,13 +465,13 @@ L_Sub_cp_infile_lenchk_end:
 
         ' The summary lines are padded to the longer file name plus 2 so that "RECORD =" starts in
         ' the same column on both lines. Example: names of length 8 and 12 get 6 and 2 spaces.
-        intMAX_Len = Math.Max(Long.Parse(intLenKEY_OLD), Long.Parse(intLenKEY_NEW))
+        intMAX_Len = Math.Max(intLenKEY_OLD, intLenKEY_NEW)
 
         Sp_msg = ""
 
-        strRECORD_OLD = strRECORD_OLD & Sp_msg.PadRight((Long.Parse(intMAX_Len) - Long.Parse(intLenKEY_OLD)) + 2)
+        strRECORD_OLD = strRECORD_OLD & Sp_msg.PadRight(intMAX_Len - intLenKEY_OLD + 2)
         Sp_msg = ""
-        strRECORD_NEW = strRECORD_NEW & Sp_msg.PadRight((Long.Parse(intMAX_Len) - Long.Parse(intLenKEY_NEW)) + 2)
+        strRECORD_NEW = strRECORD_NEW & Sp_msg.PadRight(intMAX_Len - intLenKEY_NEW + 2)
 
         ' "00000" pads to five digits. Larger counts print in full, which shifts the following
         ' columns on that line.
@@ -511,7 +511,7 @@ L_Sub_cp_output_end:
 
         If Err.Number <> 0 Then
             'エラー発生時の処理
-            If sw Is Nothing = False Then sw.Close()
+            If sw IsNot Nothing Then sw.Close()
 
             MsgBox("エラー番号" & Err.Number & ":" & Err.Description, MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical, "ファイルコンペア")
             ShIns.strCP_FLG_ERR = "1"
