@@ -65,10 +65,9 @@ Partial Public Class Frm_cp_01
 
             If System.IO.File.Exists(ofdl_mn.FileName) Then
 
-                ' 36 is YesNo (4) plus Question (32); any answer but Yes clears the result path
-                ' and keeps nothing.
+                ' Any answer but Yes clears the result path and keeps nothing.
                 stMSG = MsgBox("指定したファイルは既に存在しています。" & Chr(10) & _
-                               "上書きしますか？", 36, "ファイルコンペア")
+                               "上書きしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルコンペア")
 
                 If Not stMSG = MsgBoxResult.Yes Then
 

@@ -97,9 +97,9 @@ Partial Public Class Frm_cp_01
                 For CCnt = 1 To wcnt
                     If Mid(TextBox1.Text, CCnt, 1) = "." Or _
                         Mid(TextBox1.Text, CCnt, 1) = "," Then
-                        ' Style 16 shows the critical-stop icon with an OK button; every
-                        ' message in this method uses it with the same title.
-                        MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                        ' Every message in this method shows the critical-stop icon with an OK
+                        ' button and the same title.
+                        MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                         TextBox1.ForeColor = System.Drawing.Color.Red
                         TextBox1.Focus()
                         err_sw = 1
@@ -119,7 +119,7 @@ Partial Public Class Frm_cp_01
                 Else
                     ' Out-of-range values, 0 and negatives included, get the general
                     ' wrong-value message rather than the whole-number one.
-                    MsgBox("指定した値に誤りがあります。", 16, "ファイルコンペア")
+                    MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルコンペア")
                     err_sw = 1
                     TextBox1.ForeColor = System.Drawing.Color.Red
                     TextBox1.Focus()
@@ -130,7 +130,7 @@ Partial Public Class Frm_cp_01
                 ' An empty box has no text to turn red, so the background is marked instead.
                 ' The missing-value messages further down follow the same rule.
                 If TextBox1.Text = vbNullString Then
-                    MsgBox("出力比較結果件数を指定して下さい。", 16, "ファイルコンペア")
+                    MsgBox("出力比較結果件数を指定して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     err_sw = 1
                     TextBox1.BackColor = System.Drawing.Color.Red
                     TextBox1.Focus()
@@ -138,7 +138,7 @@ Partial Public Class Frm_cp_01
                 Else
                     ' Non-empty text that IsNumeric rejects, such as letters, gets the same
                     ' general message as an out-of-range number.
-                    MsgBox("指定した値に誤りがあります。", 16, "ファイルコンペア")
+                    MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルコンペア")
                     err_sw = 1
                     TextBox1.ForeColor = System.Drawing.Color.Red
                     TextBox1.Focus()
@@ -166,7 +166,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st01.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st01.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st01.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st01.Focus()
                     err_sw = 1
@@ -175,7 +175,7 @@ Partial Public Class Frm_cp_01
             Next CCnt
             ' Rejects 0 and negative values, so every start position given is at least 1.
             If Integer.Parse(txt_cp_in_st01.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st01.Focus()
                 err_sw = 1
@@ -185,7 +185,7 @@ Partial Public Class Frm_cp_01
             ' Empty text passes without error so a key can be left blank. Whether a blank is
             ' allowed in this position is decided later by the pair and gap checks.
             If txt_cp_in_st01.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st01.Focus()
                 err_sw = 1
@@ -203,7 +203,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len01.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len01.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len01.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len01.Focus()
                     err_sw = 1
@@ -211,7 +211,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len01.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len01.Focus()
                 err_sw = 1
@@ -219,7 +219,7 @@ Partial Public Class Frm_cp_01
             End If
         Else
             If txt_cp_in_len01.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len01.Focus()
                 err_sw = 1
@@ -235,7 +235,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st02.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st02.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st02.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st02.Focus()
                     err_sw = 1
@@ -243,7 +243,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st02.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st02.Focus()
                 err_sw = 1
@@ -251,7 +251,7 @@ Partial Public Class Frm_cp_01
             End If
         Else
             If txt_cp_in_st02.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st02.Focus()
                 err_sw = 1
@@ -267,7 +267,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len02.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len02.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len02.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len02.Focus()
                     err_sw = 1
@@ -275,7 +275,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len02.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len02.Focus()
                 err_sw = 1
@@ -283,7 +283,7 @@ Partial Public Class Frm_cp_01
             End If
         Else
             If txt_cp_in_len02.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len02.Focus()
                 err_sw = 1
@@ -299,7 +299,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st03.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st03.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st03.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st03.Focus()
                     err_sw = 1
@@ -307,7 +307,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st03.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st03.Focus()
                 err_sw = 1
@@ -315,7 +315,7 @@ Partial Public Class Frm_cp_01
             End If
         Else
             If txt_cp_in_st03.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st03.Focus()
                 err_sw = 1
@@ -331,7 +331,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len03.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len03.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len03.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len03.Focus()
                     err_sw = 1
@@ -339,7 +339,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len03.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len03.Focus()
                 err_sw = 1
@@ -347,7 +347,7 @@ Partial Public Class Frm_cp_01
             End If
         Else
             If txt_cp_in_len03.Text <> "" Then
-                MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len03.Focus()
                 err_sw = 1
@@ -364,7 +364,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st04.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st04.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st04.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st04.Focus()
                     err_sw = 1
@@ -372,7 +372,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st04.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st04.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st04.Focus()
                 err_sw = 1
@@ -383,7 +383,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st04.Text = "" Then
             txt_cp_in_st04.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st04.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st04.Focus()
             err_sw = 1
@@ -397,7 +397,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len04.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len04.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len04.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len04.Focus()
                     err_sw = 1
@@ -405,7 +405,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len04.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len04.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len04.Focus()
                 err_sw = 1
@@ -416,7 +416,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len04.Text = "" Then
             txt_cp_in_len04.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len04.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len04.Focus()
             err_sw = 1
@@ -430,7 +430,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st05.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st05.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st05.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st05.Focus()
                     err_sw = 1
@@ -438,7 +438,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st05.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st05.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st05.Focus()
                 err_sw = 1
@@ -449,7 +449,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st05.Text = "" Then
             txt_cp_in_st05.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st05.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st05.Focus()
             err_sw = 1
@@ -463,7 +463,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len05.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len05.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len05.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len05.Focus()
                     err_sw = 1
@@ -471,7 +471,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len05.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len05.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len05.Focus()
                 err_sw = 1
@@ -482,7 +482,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len05.Text = "" Then
             txt_cp_in_len05.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len05.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len05.Focus()
             err_sw = 1
@@ -496,7 +496,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st06.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st06.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st06.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st06.Focus()
                     err_sw = 1
@@ -504,7 +504,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st06.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st06.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st06.Focus()
                 err_sw = 1
@@ -515,7 +515,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st06.Text = "" Then
             txt_cp_in_st06.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st06.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st06.Focus()
             err_sw = 1
@@ -530,7 +530,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len06.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len06.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len06.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len06.Focus()
                     err_sw = 1
@@ -538,7 +538,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len06.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len06.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len06.Focus()
                 err_sw = 1
@@ -549,7 +549,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len06.Text = "" Then
             txt_cp_in_len06.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len06.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len06.Focus()
             err_sw = 1
@@ -563,7 +563,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st07.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st07.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st07.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st07.Focus()
                     err_sw = 1
@@ -571,7 +571,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st07.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st07.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st07.Focus()
                 err_sw = 1
@@ -582,7 +582,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st07.Text = "" Then
             txt_cp_in_st07.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st07.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st07.Focus()
             err_sw = 1
@@ -596,7 +596,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len07.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len07.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len07.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len07.Focus()
                     err_sw = 1
@@ -604,7 +604,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len07.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len07.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len07.Focus()
                 err_sw = 1
@@ -615,7 +615,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len07.Text = "" Then
             txt_cp_in_len07.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len07.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len07.Focus()
             err_sw = 1
@@ -629,7 +629,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st08.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st08.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st08.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st08.Focus()
                     err_sw = 1
@@ -637,7 +637,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st08.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st08.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st08.Focus()
                 err_sw = 1
@@ -648,7 +648,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st08.Text = "" Then
             txt_cp_in_st08.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st08.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st08.Focus()
             err_sw = 1
@@ -662,7 +662,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len08.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len08.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len08.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len08.Focus()
                     err_sw = 1
@@ -670,7 +670,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len08.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len08.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len08.Focus()
                 err_sw = 1
@@ -681,7 +681,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len08.Text = "" Then
             txt_cp_in_len08.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len08.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len08.Focus()
             err_sw = 1
@@ -695,7 +695,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st09.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st09.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st09.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st09.Focus()
                     err_sw = 1
@@ -703,7 +703,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st09.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st09.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st09.Focus()
                 err_sw = 1
@@ -714,7 +714,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st09.Text = "" Then
             txt_cp_in_st09.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st09.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st09.Focus()
             err_sw = 1
@@ -728,7 +728,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len09.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len09.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len09.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len09.Focus()
                     err_sw = 1
@@ -736,7 +736,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len09.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len09.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len09.Focus()
                 err_sw = 1
@@ -747,7 +747,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len09.Text = "" Then
             txt_cp_in_len09.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len09.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len09.Focus()
             err_sw = 1
@@ -761,7 +761,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st10.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st10.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_st10.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_st10.Focus()
                     err_sw = 1
@@ -769,7 +769,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_st10.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st10.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st10.Focus()
                 err_sw = 1
@@ -780,7 +780,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_st10.Text = "" Then
             txt_cp_in_st10.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_st10.ForeColor = System.Drawing.Color.Red
             txt_cp_in_st10.Focus()
             err_sw = 1
@@ -794,7 +794,7 @@ Partial Public Class Frm_cp_01
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_len10.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_len10.Text, CCnt, 1) = "," Then
-                    MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+                    MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                     txt_cp_in_len10.ForeColor = System.Drawing.Color.Red
                     txt_cp_in_len10.Focus()
                     err_sw = 1
@@ -802,7 +802,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             If Integer.Parse(txt_cp_in_len10.Text) < 1 Then
-                MsgBox("ゼロより大きい値を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len10.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len10.Focus()
                 err_sw = 1
@@ -813,7 +813,7 @@ Partial Public Class Frm_cp_01
         ElseIf txt_cp_in_len10.Text = "" Then
             txt_cp_in_len10.ForeColor = Color.Black
         Else
-            MsgBox("整数を入力して下さい。", 16, "ファイルコンペア")
+            MsgBox("整数を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
             txt_cp_in_len10.ForeColor = System.Drawing.Color.Red
             txt_cp_in_len10.Focus()
             err_sw = 1
@@ -831,11 +831,11 @@ Partial Public Class Frm_cp_01
             ' Testing the start first means the start box is the one reported when it is the
             ' empty half; otherwise the length is missing.
             If txt_cp_in_st01.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st01.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st01.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len01.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len01.Focus()
             End If
@@ -847,11 +847,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st02.Text <> vbNullString And txt_cp_in_len02.Text <> vbNullString) Then
         Else
             If txt_cp_in_st02.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st02.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st02.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len02.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len02.Focus()
             End If
@@ -863,11 +863,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st03.Text <> vbNullString And txt_cp_in_len03.Text <> vbNullString) Then
         Else
             If txt_cp_in_st03.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st03.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st03.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len03.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len03.Focus()
             End If
@@ -879,11 +879,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st04.Text <> vbNullString And txt_cp_in_len04.Text <> vbNullString) Then
         Else
             If txt_cp_in_st04.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st04.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st04.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len04.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len04.Focus()
             End If
@@ -895,11 +895,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st05.Text <> vbNullString And txt_cp_in_len05.Text <> vbNullString) Then
         Else
             If txt_cp_in_st05.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st05.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st05.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len05.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len05.Focus()
             End If
@@ -911,11 +911,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st06.Text <> vbNullString And txt_cp_in_len06.Text <> vbNullString) Then
         Else
             If txt_cp_in_st06.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st06.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st06.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len06.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len06.Focus()
             End If
@@ -927,11 +927,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st07.Text <> vbNullString And txt_cp_in_len07.Text <> vbNullString) Then
         Else
             If txt_cp_in_st07.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st07.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st07.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len07.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len07.Focus()
             End If
@@ -943,11 +943,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st08.Text <> vbNullString And txt_cp_in_len08.Text <> vbNullString) Then
         Else
             If txt_cp_in_st08.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st08.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st08.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len08.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len08.Focus()
             End If
@@ -959,11 +959,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st09.Text <> vbNullString And txt_cp_in_len09.Text <> vbNullString) Then
         Else
             If txt_cp_in_st09.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st09.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st09.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len09.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len09.Focus()
             End If
@@ -975,11 +975,11 @@ Partial Public Class Frm_cp_01
             (txt_cp_in_st10.Text <> vbNullString And txt_cp_in_len10.Text <> vbNullString) Then
         Else
             If txt_cp_in_st10.Text = vbNullString Then
-                MsgBox("開始桁を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("開始桁を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st10.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st10.Focus()
             Else
-                MsgBox("長さを入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("長さを入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len10.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len10.Focus()
             End If
@@ -1143,56 +1143,56 @@ Partial Public Class Frm_cp_01
         ' the filled key that comes after it.
         If err_sw = 1 Then
             If sv_stKey = 1 Then
-                MsgBox("(1)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(1)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 ' Both boxes of the key are marked on the background, because both are empty.
                 txt_cp_in_st01.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len01.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st01.Focus()
             End If
             If sv_stKey = 2 Then
-                MsgBox("(2)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(2)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st02.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len02.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st02.Focus()
             End If
             If sv_stKey = 3 Then
-                MsgBox("(3)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(3)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st03.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len03.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st03.Focus()
             End If
             If sv_stKey = 4 Then
-                MsgBox("(4)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(4)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st04.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len04.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st04.Focus()
             End If
             If sv_stKey = 5 Then
-                MsgBox("(5)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(5)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st05.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len05.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st05.Focus()
             End If
             If sv_stKey = 6 Then
-                MsgBox("(6)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(6)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st06.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len06.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st06.Focus()
             End If
             If sv_stKey = 7 Then
-                MsgBox("(7)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(7)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st07.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len07.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st07.Focus()
             End If
             If sv_stKey = 8 Then
-                MsgBox("(8)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(8)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st08.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len08.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st08.Focus()
             End If
             If sv_stKey = 9 Then
-                MsgBox("(9)を入力して下さい。", 16, "ファイルコンペア")
+                MsgBox("(9)を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st09.BackColor = System.Drawing.Color.Red
                 txt_cp_in_len09.BackColor = System.Drawing.Color.Red
                 txt_cp_in_st09.Focus()

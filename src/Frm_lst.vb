@@ -76,12 +76,11 @@ Public Class Frm_lst
             '既存ファイルの場合は上書きを確認
             If System.IO.File.Exists(ofd.FileName) Then
                 Dim result As String
-                ' 4 + 32 is Yes/No buttons with a question icon. Only 6 (Yes) accepts the
-                ' overwrite.
-                result = MsgBox("指定したファイルは既に存在しています。" & vbLf & "上書きしますか？", 4 + 32, "ファイルダンプ")
+                ' Only Yes accepts the overwrite.
+                result = MsgBox("指定したファイルは既に存在しています。" & vbLf & "上書きしますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルダンプ")
 
                 '「はい」以外が押された時
-                If result <> 6 Then
+                If result <> MsgBoxResult.Yes Then
                     '対象ファイル項目を初期化
                     Me.txt_lst_out.Text = Nothing
                     ofd = Nothing
@@ -185,10 +184,10 @@ Public Class Frm_lst
         '入力チェック
         If txt_lst_in.Text = Nothing Or txt_lst_out.Text = Nothing Then
             If txt_lst_in.Text = Nothing Then
-                MsgBox("ファイルダンプを取得するファイルを指定して下さい。", 16, "ファイルダンプ")
+                MsgBox("ファイルダンプを取得するファイルを指定して下さい。", MsgBoxStyle.Critical, "ファイルダンプ")
                 Me.ActiveControl = Me.btn_lst_in
             ElseIf txt_lst_out.Text = Nothing Then
-                MsgBox("格納結果ファイルを指定して下さい。", 16, "ファイルダンプ")
+                MsgBox("格納結果ファイルを指定して下さい。", MsgBoxStyle.Critical, "ファイルダンプ")
                 Me.ActiveControl = Me.btn_lst_out
             End If
         Else
@@ -200,20 +199,20 @@ Public Class Frm_lst
                         Me.txt_lst_op_st.ForeColor = Color.Black
                         Me.txt_lst_op_st.BackColor = Color.White
                     Else
-                        MsgBox("指定した値に誤りがあります。", 16, "ファイルダンプ")
+                        MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                         Me.txt_lst_op_st.ForeColor = Color.Red
                         Me.txt_lst_op_st.BackColor = Color.White
                         txt_lst_op_st.Focus()
                         Exit Sub
                     End If
                 ElseIf Me.txt_lst_op_st.Text = Nothing Then
-                    MsgBox("出力範囲を指定して下さい。", 16)
+                    MsgBox("出力範囲を指定して下さい。", MsgBoxStyle.Critical)
                     Me.txt_lst_op_st.ForeColor = Color.Black
                     Me.txt_lst_op_st.BackColor = Color.Red
                     Me.txt_lst_op_st.Focus()
                     Exit Sub
                 Else
-                    MsgBox("指定した値に誤りがあります。", 16, "ファイルダンプ")
+                    MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                     Me.txt_lst_op_st.ForeColor = Color.Red
                     Me.txt_lst_op_st.BackColor = Color.White
                     txt_lst_op_st.Focus()
@@ -234,14 +233,14 @@ Public Class Frm_lst
                         Me.txt_lst_op_ed.ForeColor = Color.Black
                         Me.txt_lst_op_ed.BackColor = Color.White
                     Else
-                        MsgBox("指定した値に誤りがあります。", 16, "ファイルダンプ")
+                        MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                         Me.txt_lst_op_ed.ForeColor = Color.Red
                         Me.txt_lst_op_ed.BackColor = Color.White
                         txt_lst_op_ed.Focus()
                         Exit Sub
                     End If
                 Else
-                    MsgBox("指定した値に誤りがあります。", 16, "ファイルダンプ")
+                    MsgBox("指定した値に誤りがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                     Me.txt_lst_op_ed.ForeColor = Color.Red
                     Me.txt_lst_op_ed.BackColor = Color.White
                     Me.txt_lst_op_ed.Focus()
@@ -259,7 +258,7 @@ Public Class Frm_lst
                         Me.txt_lst_op_ed.ForeColor = Color.Black
                         Me.txt_lst_op_ed.BackColor = Color.White
                     Else
-                        MsgBox("出力範囲の値に誤りがあります。", 16, "ファイルダンプ")
+                        MsgBox("出力範囲の値に誤りがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                         Me.txt_lst_op_ed.ForeColor = Color.Red
                         Me.txt_lst_op_ed.BackColor = Color.White
                         txt_lst_op_ed.Focus()
@@ -285,7 +284,7 @@ Public Class Frm_lst
             btn_lst_can.Enabled = True
 
             '確認メッセージで「はい」が押された時に行う処理
-            If Antwort = 6 Then
+            If Antwort = MsgBoxResult.Yes Then
                 '使用不可ボタン設定
                 btn_lst_end.Enabled = False
                 '実行中フラグ
@@ -309,7 +308,7 @@ Public Class Frm_lst
                 End If
                 '読み込みファイルのバイトレングス取得
                 If FileLen(File_in_name) <= 0 Then
-                    MsgBox("入力ファイルが０件です。", 16, "ファイルダンプ")
+                    MsgBox("入力ファイルが０件です。", MsgBoxStyle.Critical, "ファイルダンプ")
                     Sub_lst_btn_ctrl()
                     Me.share_instance.blExe_Flg = False
                     btn_lst_in.Focus()
@@ -343,7 +342,7 @@ Public Class Frm_lst
 
                 '出力範囲指定(開始件数)が入力レコード数を超えていないかチェック
                 If Val(txt_lst_op_st.Text) > Total_rec Then
-                    MsgBox("出力範囲指定(開始件数)が不正です。", 16, "ファイルダンプ")
+                    MsgBox("出力範囲指定(開始件数)が不正です。", MsgBoxStyle.Critical, "ファイルダンプ")
                     Sub_lst_btn_ctrl()
                     Me.share_instance.blExe_Flg = False
                     txt_lst_op_st.ForeColor = Color.Red
@@ -394,7 +393,7 @@ Public Class Frm_lst
                     ' range, because this check runs before the range test.
                     If buffer = "" Then
                         sr.Close()
-                        MsgBox("入力レコード内容にゼロバイトのレコードがあります。", 16, "ファイルダンプ")
+                        MsgBox("入力レコード内容にゼロバイトのレコードがあります。", MsgBoxStyle.Critical, "ファイルダンプ")
                         Sub_lst_btn_ctrl()
                         ProgressBar1.Value = 0
                         Me.share_instance.blExe_Flg = False
@@ -500,7 +499,7 @@ Public Class Frm_lst
 Cancel_Process:
         '中止時の処理
         If LSTCancel_Flg = True Then    '中止ボタン押下時の処理
-            MsgBox("処理を中断しました。", 64, "ファイルダンプ")
+            MsgBox("処理を中断しました。", MsgBoxStyle.Information, "ファイルダンプ")
             Sub_lst_btn_ctrl()
             LSTCancel_Flg = False               '途中終了フラグ初期化処理
 
@@ -517,7 +516,7 @@ Err_Process:
         'エラー時の処理
         If Err.Number <> 0 Then
             'エラーメッセージの表示とフラグの設定
-            MsgBox("エラー番号" & CStr(Err.Number) & ":" & Err.Description, 16, "ファイルダンプ")
+            MsgBox("エラー番号" & CStr(Err.Number) & ":" & Err.Description, MsgBoxStyle.Critical, "ファイルダンプ")
             str_result = "1"
             ProgressBar1.Value = 0
 
@@ -526,14 +525,14 @@ Err_Process:
             Exit Sub
         End If
         '処理完了時のメッセージ表示
-        If Antwort = 6 Then
+        If Antwort = MsgBoxResult.Yes Then
             Antwort = Nothing
             Dim file_folder As String   '（取得したいファイル名が含まれる）フォルダーへのパス
             Antwort = MsgBox("ファイルダンプが完了しました。" & vbCrLf & _
                         "結果ファイルのあるフォルダを開きますか？", _
                         MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルダンプ")
 
-            If Antwort = 6 Then
+            If Antwort = MsgBoxResult.Yes Then
                 file_folder = share_instance.Fuc_file_path_get(File_out_name)
                 ' The folder is opened only when a path was obtained.
                 If file_folder <> Nothing Then
@@ -596,7 +595,7 @@ Err_Process:
     ''' </summary>
     Private Sub btn_lst_can_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_lst_can.Click
         '中止ボタン押下処理
-        If MsgBox("処理を中止しますか？", 36, "ファイルダンプ") = MsgBoxResult.Yes Then    '「はい」ボタンが押された場合
+        If MsgBox("処理を中止しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ファイルダンプ") = MsgBoxResult.Yes Then    '「はい」ボタンが押された場合
             LSTCancel_Flg = True        '途中終了フラグ処理実行
         End If
     End Sub
