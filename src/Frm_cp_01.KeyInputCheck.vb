@@ -161,8 +161,8 @@ Partial Public Class Frm_cp_01
             '整数チェック
             '小数点チェック
             wcnt = Len(txt_cp_in_st01.Text)
-            ' Integer.TryParse above already refuses text such as 1.5 or 1,000, so Integer.Parse
-            ' below never throws on it.
+            ' Integer.TryParse above already refuses text such as 1.5 or 1,000, so this scan finds
+            ' nothing, and ICnt holds the value that the check below tests.
             For CCnt = 1 To wcnt
                 If Mid(txt_cp_in_st01.Text, CCnt, 1) = "." Or _
                     Mid(txt_cp_in_st01.Text, CCnt, 1) = "," Then
@@ -174,7 +174,7 @@ Partial Public Class Frm_cp_01
                 End If
             Next CCnt
             ' Rejects 0 and negative values, so every start position given is at least 1.
-            If Integer.Parse(txt_cp_in_st01.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st01.Focus()
@@ -210,7 +210,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len01.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len01.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len01.Focus()
@@ -242,7 +242,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st02.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st02.Focus()
@@ -274,7 +274,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len02.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len02.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len02.Focus()
@@ -306,7 +306,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st03.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st03.Focus()
@@ -338,7 +338,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len03.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len03.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len03.Focus()
@@ -371,7 +371,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st04.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st04.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st04.Focus()
@@ -404,7 +404,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len04.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len04.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len04.Focus()
@@ -437,7 +437,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st05.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st05.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st05.Focus()
@@ -470,7 +470,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len05.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len05.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len05.Focus()
@@ -503,7 +503,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st06.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st06.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st06.Focus()
@@ -537,7 +537,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len06.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len06.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len06.Focus()
@@ -570,7 +570,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st07.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st07.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st07.Focus()
@@ -603,7 +603,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len07.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len07.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len07.Focus()
@@ -636,7 +636,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st08.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st08.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st08.Focus()
@@ -669,7 +669,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len08.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len08.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len08.Focus()
@@ -702,7 +702,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st09.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st09.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st09.Focus()
@@ -735,7 +735,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len09.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len09.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len09.Focus()
@@ -768,7 +768,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_st10.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_st10.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_st10.Focus()
@@ -801,7 +801,7 @@ Partial Public Class Frm_cp_01
                     Exit Sub
                 End If
             Next CCnt
-            If Integer.Parse(txt_cp_in_len10.Text) < 1 Then
+            If ICnt < 1 Then
                 MsgBox("ゼロより大きい値を入力して下さい。", MsgBoxStyle.Critical, "ファイルコンペア")
                 txt_cp_in_len10.ForeColor = System.Drawing.Color.Red
                 txt_cp_in_len10.Focus()
